@@ -228,6 +228,10 @@ Module CsvIO
             If InStr(ligne, "LstCVS_Begin") Then
                CSVConf = True
                CSVProg = False
+               Try
+                  FormMain.DataGridViewLists(NoListe).Visible = False
+               Catch ex As Exception
+               End Try
                NoListe = NoListe + 1
                FormMain.NumericUpDownNumList.Text = NoListe.ToString()
                NameList(NoListe) = ""
@@ -294,9 +298,9 @@ Module CsvIO
                         Case 5 ' plan de fréquences
                            Pays = liste(index)
                            FormMain.DataGridViewProg.Item(cColPlanFreq, nprg).Value = Pays
-                           ' The plan is set here, ahead of the standard column, because that
-                           ' column is where channel and frequency are reconciled.
-                           InitPlanFreq()
+                           ' The plan's table is built at the standard column, once Standard is
+                           ' known, because that column is where channel and frequency are
+                           ' reconciled.
                         Case 6 ' polarisation
                            FormMain.DataGridViewProg.Item(cColPolar, nprg).Value = liste(index)
                         Case 7 ' bande LNB
@@ -306,6 +310,7 @@ Module CsvIO
                         ' whichever of frequency or channel the row left empty.
                         Case 8 ' standard
                            Standard = liste(index)
+                           InitPlanFreq()
                            FormMain.DataGridViewProg.Item(cColStd, nprg).Value = Standard
                            CellColor(Standard, nprg)
                            If NoCanal = -1 Then ' la case canal n'est pas remplie
@@ -363,12 +368,13 @@ Module CsvIO
                For index = -1 To liste.Length
                   If (index > cColM4BW) Then Exit For
                   If index >= 0 Then
-                     If Not liste(index) Is Nothing Then
+                     ' Each multiplex starts with no channel, as each program row does.
+                     If index = cColM1Freq Or index = cColM2Freq Or index = cColM3Freq Or index = cColM4Freq Then NoCanal = -1
+                     If Not (liste(index + 1) Is Nothing Or liste(index + 1) = "") Then
                         Select Case index
                            Case cColPlanT
                               Pays = liste(index + 1)
                               FormPointageT.DataGridViewTer.Item(index, nprg).Value = Pays
-                              InitPlanFreq()
                            Case cColM1Freq, cColM2Freq, cColM3Freq, cColM4Freq
                               Try
                                  Frequence = CDbl(liste(index + 1)) * 1000
@@ -391,6 +397,7 @@ Module CsvIO
                            ' and 3.
                            Case cColM1Std, cColM2Std, cColM3Std, cColM4Std
                               Standard = liste(index + 1)
+                              InitPlanFreq()
                               FormPointageT.DataGridViewTer.Item(index, nprg).Value = Standard
                               If NoCanal = -1 Then ' la case canal n'est pas remplie
                                  ChercheCanal(Frequence)
@@ -572,6 +579,10 @@ Module CsvIO
          ' A full configuration opened the pointing forms when their sections were met. They are
          ' hidden again and list 0 is shown.
          If CSVConf Then
+            Try
+               FormMain.DataGridViewLists(NoListe).Visible = False
+            Catch ex As Exception
+            End Try
             NoListe = 0
             Call UpdateList()
             FormPointageT.Visible = False
@@ -752,12 +763,12 @@ Module CsvIO
          If Not FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value Is Nothing Then ' compatibilité ancien format
             If FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value.ToString = "SATCR (EN50494)" Then
                buff = buff & "DiSEqC" & ";"
-            End If
-            If FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value.ToString = "SCD2 (EN50607)" Then
+            ElseIf FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value.ToString = "SCD2 (EN50607)" Then
                buff = buff & "SCD2" & ";"
-            End If
-            If FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value.ToString = "SKY (EN50607+)" Then
+            ElseIf FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value.ToString = "SKY (EN50607+)" Then
                buff = buff & "SKY" & ";"
+            Else
+               buff = buff & FormMain.DataGridViewLists(liste).Item(cColSatCR, i).Value.ToString & ";"
             End If
          Else
             buff = buff & ";"

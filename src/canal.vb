@@ -391,7 +391,7 @@ Module canal
             Next
         Else
             Select Case Pays
-                Case "cOIRT"
+                Case "OIRT"
                     Select Case freq
                         Case 49750
                             NomCanal = "R 1"
@@ -589,7 +589,7 @@ Module canal
                         End If
                     End If
 
-                Case "Europe", "Europe cable", "France", "france cable"
+                Case "Europe", "Europe cable", "France", "France cable"
                     If Pays = "France" Then
                         If freq = 55750 Then NomCanal = "L02" : Exit Sub
                         If freq = 60500 Then NomCanal = "L03" : Exit Sub
