@@ -2,6 +2,10 @@ Public Class DemarrageTests
 
     <Fact>
     Public Sub LeDemarrageMontreLesProgrammesEtLaListe0()
+        ' A new main window, with the state of a program that starts.
+        RENSAREN.My.MyProject.Forms.FormMain = Nothing
+        NoListe = 0
+        CurrentFile = Nothing
         Dim fenetre As FormMain = RENSAREN.My.MyProject.Forms.FormMain
         fenetre.Show()
         Assert.Equal(1000, fenetre.DataGridViewProg.Rows.Count)
