@@ -12,7 +12,6 @@ Public Class FormMain
         For n As Integer = 0 To cNbListe - 1
             DataGridViewLists(n) = New DataGridView
             With DataGridViewLists(n)
-                .Name = "DataGridViewLists" & n
                 .AllowUserToAddRows = False
                 .AllowUserToDeleteRows = False
                 .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
@@ -20,7 +19,7 @@ Public Class FormMain
                 .Size = New Size(DataGridViewProg.Width, ClientSize.Height - .Top - 12)
                 .Visible = False
                 For Each entete As String In entetes
-                    .Columns.Add("Col" & entete.Replace(" ", ""), entete)
+                    .Columns.Add(entete, entete)
                 Next
             End With
             Controls.Add(DataGridViewLists(n))
