@@ -183,7 +183,7 @@ Module CsvIO
       CSVList = False
       CSVTer = False
       CSVSat = False
-      Dim file As New StreamReader(filename)
+      Using file As New StreamReader(filename)
       If Not file Is Nothing Then
          FormMain.Cursor = Cursors.WaitCursor
          ' A file named like "C:\LST05.CSV" loads a single list. "LST" is found at 4, so Pos_Begin
@@ -192,7 +192,7 @@ Module CsvIO
          Dim Pos_Begin As Integer = InStr(UCase(filename), "LST") + 3
          Dim Pos_End As Integer = InStr(UCase(filename), ".CSV")
          ' effacer cette liste
-         If Pos_Begin > 0 And Pos_End > 0 And (Pos_End - Pos_Begin) = 2 Then
+         If Pos_Begin > 3 And Pos_End > 0 And (Pos_End - Pos_Begin) = 2 Then
             Try
                ' The grid of the list on screen is hidden before NoListe changes; any error is
                ' ignored.
@@ -252,8 +252,10 @@ Module CsvIO
             ' are skipped and do not advance the row counter.
             If CSVProg And Not ligne = Nothing Then
                ' Reset for every row, so an empty channel field stays at -1 and the channel is
-               ' looked up from the frequency instead.
+               ' looked up from the frequency instead, and an empty or unreadable frequency is 0,
+               ' not the previous row's.
                NoCanal = -1
+               Frequence = 0
                For index = 0 To liste.Length - 1
                   If (index > cColInv) Then Exit For
                   If Not (liste(index) Is Nothing Or liste(index) = "") Then
@@ -368,8 +370,8 @@ Module CsvIO
                For index = -1 To liste.Length
                   If (index > cColM4BW) Then Exit For
                   If index >= 0 Then
-                     ' Each multiplex starts with no channel, as each program row does.
-                     If index = cColM1Freq Or index = cColM2Freq Or index = cColM3Freq Or index = cColM4Freq Then NoCanal = -1
+                     ' Each multiplex starts with no channel and no frequency, as each program row does.
+                     If index = cColM1Freq Or index = cColM2Freq Or index = cColM3Freq Or index = cColM4Freq Then NoCanal = -1 : Frequence = 0
                      If Not (liste(index + 1) Is Nothing Or liste(index + 1) = "") Then
                         Select Case index
                            Case cColPlanT
@@ -595,6 +597,7 @@ Module CsvIO
          FormMain.Cursor = Cursors.Default
          file.Close()
       End If
+      End Using
 
    End Sub
 #End Region

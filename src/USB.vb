@@ -30,9 +30,9 @@ Module USB
                     SousRep = IO.Directory.GetDirectories(d.Name, "CONF", IO.SearchOption.TopDirectoryOnly)
                     If SousRep.Length > 0 Then
                         Dim FichierCSV() As String
-                        ' The search runs from the drive root through all subfolders. The path
-                        ' filter below keeps only files under CONF.
-                        FichierCSV = IO.Directory.GetFiles(d.Name, "*.CSV", IO.SearchOption.AllDirectories)
+                        ' The search runs from CONF through its subfolders, so the rest of the
+                        ' drive is not read. The path filter below keeps only files under CONF.
+                        FichierCSV = IO.Directory.GetFiles(SousRep(0), "*.CSV", IO.SearchOption.AllDirectories)
                         If FichierCSV.Length > 0 Then
 
                             Dim NomDuFichier As String

@@ -99,7 +99,8 @@ Module canal
     Public Sub ChercheCanal(ByVal freq As Double)
 
         If Standard = "DAB" Then
-            If NoCanal <> -1 Then
+            ' A channel found under another standard can lie beyond the 41 DAB blocks.
+            If NoCanal <> -1 And NoCanal <= 40 Then
                 ' DAB blocks are matched on their table centre with a 30 kHz window and no carrier
                 ' offset. In the table 5A is 174928, so the values are in kHz.
                 If Math.Abs(TabCanalDAB(NoCanal).freq - freq) <= 30 Then Exit Sub

@@ -180,24 +180,37 @@ Public Class FichiersTests
             "0;Radio;;;12;Europe;;;DAB;",
             "1;TV;;474.000;;Europe;;;DVB-T/H;",
             "2;Moscou;;49.750;;OIRT;;;PAL;",
-            "3;Cable;;471.250;;France cable;;;PAL;"}))
+            "3;Cable;;471.250;;France cable;;;PAL;",
+            "4;Vide;;;;Europe;;;PAL;"}))
         Dim prog As DataGridView = fenetre.DataGridViewProg
         Assert.Equal("12 ( 8A)", prog.Item(cColCanal, 0).Value)
         Assert.Equal("21 (E21)", prog.Item(cColCanal, 1).Value)
         Assert.Equal("1 (R 1)", prog.Item(cColCanal, 2).Value)
         Assert.Equal("21 (E21)", prog.Item(cColCanal, 3).Value)
+        Assert.Equal("", prog.Item(cColCanal, 4).Value)
+
+        ' A channel beyond the 41 DAB blocks, found under a TV standard, then a DAB search.
+        Pays = "Europe"
+        Standard = "PAL"
+        InitPlanFreq()
+        ChercheCanal(FrequenceCanal(60))
+        Standard = "DAB"
+        ChercheCanal(TabCanalDAB(12).freq)
+        Assert.Equal(12, NoCanal)
     End Sub
 
     <Fact>
     Public Sub ChaqueMultiplexDeLaTableTerrestreALeSien()
         Demarre()
-        LitCSV(Fichier("Ter.csv", Table(EnteteTer, 10, "0;Paris;Europe;474.000;;DVB-T/H;8;482.000;;DVB-T/H;8;;;;;;;;;")))
+        LitCSV(Fichier("Ter.csv", Table(EnteteTer, 10, "0;Paris;Europe;474.000;;DVB-T/H;8;482.000;;DVB-T/H;8;;;DVB-T/H;8;;;;;;")))
         Dim ter As DataGridView = RENSAREN.My.MyProject.Forms.FormPointageT.DataGridViewTer
         Assert.Equal("474.000", ter.Item(cColM1Freq, 0).Value)
         Assert.Equal("21 (E21)", ter.Item(cColM1Canal, 0).Value)
         Assert.Equal("482.000", ter.Item(cColM2Freq, 0).Value)
         Assert.Equal("22 (E22)", ter.Item(cColM2Canal, 0).Value)
-        For colonne As Integer = cColM3Freq To cColM4BW
+        Assert.Equal("", ter.Item(cColM3Freq, 0).Value)
+        Assert.Equal("", ter.Item(cColM3Canal, 0).Value)
+        For colonne As Integer = cColM4Freq To cColM4BW
             Assert.Equal("", ter.Item(colonne, 0).Value)
         Next
         For colonne As Integer = cColNomTer To cColM4BW
