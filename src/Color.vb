@@ -15,96 +15,96 @@ Module Color
         Select Case standard
             Case "", "-"
             Case "BG", "DK", "I", "L", "MN"
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "FM"
-                Clrs(5) = ColorOff
-                Clrs(6) = ColorOff
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColCanal) = ColorOff
+                Clrs(cColPlanFreq) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "DAB"
-                Clrs(6) = ColorOff
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColPlanFreq) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "CW"
-                Clrs(5) = ColorOff
-                Clrs(6) = ColorOff
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColCanal) = ColorOff
+                Clrs(cColPlanFreq) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "DVB-C", "MCNS"
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "DVB-C2"
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "DVB-T/H"
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(12) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColSR) = ColorOff
             Case "DVB-T2"
-                Clrs(7) = ColorOff
-                Clrs(8) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColPolar) = ColorOff
+                Clrs(cColBande) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "PAL", "SECAM", "NTSC"
-                Clrs(5) = ColorOff
-                Clrs(6) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(12) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColCanal) = ColorOff
+                Clrs(cColPlanFreq) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColSR) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
             Case "DVB-S", "DSS", "DVB-S2"
-                Clrs(5) = ColorOff
-                Clrs(6) = ColorOff
-                Clrs(9) = ColorOff
-                Clrs(10) = ColorOff
-                Clrs(11) = ColorOff
-                Clrs(13) = ColorOff
-                Clrs(14) = ColorOff
+                Clrs(cColCanal) = ColorOff
+                Clrs(cColPlanFreq) = ColorOff
+                Clrs(cColAudio) = ColorOff
+                Clrs(cColConst) = ColorOff
+                Clrs(cColBW) = ColorOff
+                Clrs(cColGI) = ColorOff
+                Clrs(cColInv) = ColorOff
         End Select
 
         ' All of columns 5 to 14 are rewritten on each call, so grey left by an earlier standard
         ' is cleared. For example, "FM" greys 5 to 8 and 10 to 14, leaving only 9 on. The grid
         ' needs at least 15 columns and a valid row.
-        For i As Integer = 5 To 14
+        For i As Integer = cColCanal To cColInv
             Dg.Item(i, row).Style.BackColor = Clrs(i)
         Next
 

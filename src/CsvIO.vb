@@ -466,20 +466,20 @@ Module CsvIO
             ' The nprg check keeps rows past the end of the list grid from being written.
             If CSVList And nprg < cNbLigne And Not ligne = Nothing Then
                For index = -1 To liste.Length - 2
-                  If index > 8 Then Exit For
+                  If index > cColOneTouch Then Exit For
                   ' Older files name the SatCR choice "DiSEqC", "SCD2" or "SKY". These are widened
                   ' to the names the grid uses, and EcritCSVListe maps them back to the short
                   ' names on save.
-                  If index = 5 And liste(index + 1) = "DiSEqC" Then ' compatibilité ancien format
+                  If index = cColSatCR And liste(index + 1) = "DiSEqC" Then ' compatibilité ancien format
                      liste(index + 1) = "SATCR (EN50494)"
                   End If
-                  If index = 5 And liste(index + 1) = "SATCR (EN50494)" Then
+                  If index = cColSatCR And liste(index + 1) = "SATCR (EN50494)" Then
                      liste(index + 1) = "SATCR (EN50494)"
                   End If
-                  If index = 5 And liste(index + 1) = "SCD2" Then ' compatibilité ancien format
+                  If index = cColSatCR And liste(index + 1) = "SCD2" Then ' compatibilité ancien format
                      liste(index + 1) = "SCD2 (EN50607)"
                   End If
-                  If index = 5 And liste(index + 1) = "SKY" Then ' compatibilité ancien format
+                  If index = cColSatCR And liste(index + 1) = "SKY" Then ' compatibilité ancien format
                      liste(index + 1) = "SKY (EN50607+)"
                   End If
                   If index >= 0 Then
@@ -528,7 +528,7 @@ Module CsvIO
                   ' The program grid is rebuilt with 1000 rows numbered in their first cell, so
                   ' fields left empty in the file stay blank.
                   FormMain.DataGridViewProg.Rows.Clear()
-                  For i As Integer = 0 To 999
+                  For i As Integer = 0 To cNbProg - 1
                      FormMain.DataGridViewProg.Rows.Add(New String() {CStr(i)})
                   Next
                End If
@@ -711,7 +711,7 @@ Module CsvIO
       ' Moving the current cell ends any edit in progress, so a value still being typed is
       ' committed before the rows are read.
       FormMain.DataGridViewProg.CurrentCell = FormMain.DataGridViewProg.Rows(0).Cells(0) 'positionnement sur la première cellule du tableau prog
-      For i As Integer = 0 To 999
+      For i As Integer = 0 To cNbProg - 1
          ' Every row starts with its index. LitCSV uses it as the row number for programs and
          ' skips it for the other tables.
          buff = i.ToString & ";"
@@ -856,7 +856,7 @@ Module CsvIO
    ''' </summary>
    Public Sub UpdateList()
       If NoListe < 0 Then NoListe = 0
-      If NoListe >= cNbListe Then NoListe = 19
+      If NoListe >= cNbListe Then NoListe = cNbListe - 1
       With FormMain
          .NumericUpDownNumList.Text = NoListe.ToString()
          .TextBoxNameList.Text = NameList(NoListe)

@@ -43,7 +43,7 @@ Module Tip
 
             ' Indexes 0 to 19 are used, so DataGridViewLists must hold at least 20 grids or this
             ' loop throws.
-            For n As Integer = 0 To 19
+            For n As Integer = 0 To cNbListe - 1
                 .SetToolTip(FormMain.DataGridViewLists(n), My.Resources.DataGridViewLists)
             Next
 
