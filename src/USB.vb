@@ -86,7 +86,7 @@ Module USB
         Dim SubDirectoryLocation As String
         USB = ""
         SubDirectoryLocation = ""
-        Dim erreur As Boolean
+        Dim ok As Boolean
 
         Try
             While (USB = "")
@@ -99,12 +99,12 @@ Module USB
                         My.Computer.FileSystem.CreateDirectory(SubDirectoryLocation)
                         SubDirectoryLocation = My.Computer.FileSystem.CombinePath(SubDirectoryLocation, "Conf.csv")
 
-                        CsvIO.EcritCSV(SubDirectoryLocation, False, erreur)
+                        CsvIO.EcritCSV(SubDirectoryLocation, False, ok)
 
                         SubDirectoryLocation = My.Computer.FileSystem.CombinePath(USB, "Conf.csv")
 
-                        CsvIO.EcritCSV(SubDirectoryLocation, False, erreur)
-                        If erreur Then
+                        CsvIO.EcritCSV(SubDirectoryLocation, False, ok)
+                        If ok Then
                             MessageBox.Show(My.Resources.msgUSBOK + USB)
                         Else
                             MessageBox.Show(My.Resources.msgUSBFail)
