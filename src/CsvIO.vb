@@ -473,9 +473,6 @@ Module CsvIO
                   If index = cColSatCR And liste(index + 1) = "DiSEqC" Then ' compatibilité ancien format
                      liste(index + 1) = "SATCR (EN50494)"
                   End If
-                  If index = cColSatCR And liste(index + 1) = "SATCR (EN50494)" Then
-                     liste(index + 1) = "SATCR (EN50494)"
-                  End If
                   If index = cColSatCR And liste(index + 1) = "SCD2" Then ' compatibilité ancien format
                      liste(index + 1) = "SCD2 (EN50607)"
                   End If
